@@ -1,0 +1,167 @@
+Imports System.IO
+
+Public Class Form1
+
+    Private ferr As Integer
+
+    Private Sub TextBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop
+        Dim fname As String
+        Dim fname2 As String
+        Dim f2info As FileInfo
+        Dim fopt As String
+        Dim flv_tarea As String
+        Dim exttmp As String
+        Dim cnt As Integer
+        Dim exttail As String
+        Dim ext As Integer
+        Dim extpar As Integer
+        Dim tmpstr As String
+        Dim tmpout As String
+        Dim sbar1 As New ToolStripStatusLabel
+        ' ferr is a bit set: 1 means cws2fws.exe is missing, 2 means ffmpeg.exe is missing.
+        If (ferr And 1) <> 0 Then
+            MessageBox.Show( _
+                 "cws2fws.exe が無いため変換できません。", "CWS2FWS変換君", _
+                  MessageBoxButtons.OK, _
+                  MessageBoxIcon.Exclamation)
+        End If
+        If (ferr And 2) <> 0 Then
+            MessageBox.Show( _
+                 "ffmpeg.exe が無いため変換できません。", "CWS2FWS変換君", _
+                  MessageBoxButtons.OK, _
+                  MessageBoxIcon.Exclamation)
+        End If
+        ' A missing helper blocks every option, including the FLV-only one.
+        If ferr > 0 Then
+            Exit Sub
+        End If
+        ' Only the first dropped file is converted.
+        TextBox1.Text = e.Data.GetData(DataFormats.FileDrop)(0)
+        TextBox6.Text = ""
+
+        File.Copy(TextBox1.Text, "C:\windows\temp\temp.flv", True)
+
+        exttmp = ""
+        flv_tarea = ""
+        ' Walks the path from the end: trailing ASCII or full-width spaces are skipped, characters
+        ' before the last backslash form the file name, and the rest forms the folder. Example:
+        ' "D:\v\clip.flv" gives "D:\v\" and "clip.flv".
+        For cnt = 0 To Len(TextBox1.Text) - 1
+            tmpstr = Mid(TextBox1.Text, Len(TextBox1.Text) - cnt, 1)
+            If (tmpstr = " " Or tmpstr = "　") And extpar = 0 Then
+                Continue For
+            End If
+            If tmpstr = "\" And extpar = 0 Then
+                extpar = 1
+            End If
+            If extpar = 0 Then
+                exttmp = tmpstr & exttmp
+            Else
+                flv_tarea = tmpstr & flv_tarea
+            End If
+        Next
+        ' Drops the last four characters as the extension, so "clip.flv" becomes "clip".
+        fname = Mid(exttmp, 1, Len(exttmp) - 4)
+        'フォーマット判定
+        fname2 = "C:\windows\temp\temp.flv"
+        f2info = New FileInfo(fname2)
+        If (f2info.Exists = True AndAlso f2info.Length > 0) Then
+            Dim int As New BinaryReader(f2info.OpenRead())
+            ' ToString gives two hex digits per byte, e.g. first byte 0x43 yields "43", which the
+            ' implicit conversion to Integer reads as decimal 43.
+            ext = BitConverter.ToString(int.ReadBytes(1))
+            int.Close()
+            int = Nothing
+        End If
+        '43->CWS
+        TextBox6.Text = "FLV"
+        If ext = 43 Then
+            fopt = " C:\windows\temp\temp.flv C:\windows\temp\temp_.flv"
+            Dim p As Process = Process.Start("cws2fws", fopt)
+            ' Waiting ensures temp_.flv exists before the next step reads it.
+            p.WaitForExit()
+            p.Close()
+            p.Dispose()
+            TextBox6.Text = "CWS"
+        Else
+            ' Copying unchanged keeps temp_.flv as the single input for every later step.
+            File.Copy("C:\windows\temp\temp.flv", "C:\windows\temp\temp_.flv", True)
+        End If
+        If RadioButton2.Checked Then
+            Dim p As Process = Process.Start("ffmpeg", _
+                               "-i C:\windows\temp\temp_.flv " & _
+                              TextBox4.Text & _
+                              " C:\windows\temp\temp.wmp")
+            p.WaitForExit()
+            p.Close()
+            p.Dispose()
+            ' The result goes beside the original as name plus the TextBox2 suffix.
+            File.Copy("C:\windows\temp\temp.wmp", flv_tarea & fname & TextBox2.Text & ".wmp", True)
+            File.Delete("C:\windows\temp\temp.flv")
+            File.Delete("C:\windows\temp\temp_.flv")
+            File.Delete("C:\windows\temp\temp.wmp")
+        End If
+        If RadioButton3.Checked Then
+            tmpout = TextBox5.Text
+            exttail = ".avi"
+        End If
+        If RadioButton4.Checked Then
+            tmpout = TextBox5.Text
+            exttail = ".avi"
+        End If
+        If RadioButton5.Checked Then
+            File.Copy("C:\windows\temp\temp_.flv", flv_tarea & fname & TextBox2.Text & ".flv", True)
+            File.Delete("C:\windows\temp\temp.flv")
+            File.Delete("C:\windows\temp\temp_.flv")
+        End If
+        If RadioButton1.Checked Then
+            Dim p As Process = Process.Start("ffmpeg", _
+                              "-i C:\windows\temp\temp_.flv " & _
+                             TextBox3.Text & _
+                             "C:\windows\temp\temp.mp3")
+            p.WaitForExit()
+            p.Close()
+            p.Dispose()
+            File.Copy("C:\windows\temp\temp.mp3", flv_tarea & fname & TextBox2.Text & ".mp3", True)
+            File.Delete("C:\windows\temp\temp.flv")
+            File.Delete("C:\windows\temp\temp_.flv")
+            File.Delete("C:\windows\temp\temp.mp3")
+        End If
+    End Sub
+
+    Private Sub TextBox1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            e.Effect = DragDropEffects.Copy
+        End If
+    End Sub
+
+    Private Sub CWS2FWS変換君についてToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CWS2FWS変換君についてToolStripMenuItem.Click
+        AboutBox1.Show()
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim msg As String
+
+        'マイコンピュータを取得
+        With My.Computer.FileSystem
+            If .FileExists("cws2fws.exe") = False Then
+                msg = "cws2fws.exe がありません。" & Chr(10) & "ダウンロードしてく同一ディレクトリにコピーしてください。"
+                ferr = 1
+                   MessageBox.Show(msg, "CWS2FWS変換君", _
+                                   MessageBoxButtons.OK, _
+                                   MessageBoxIcon.Exclamation)
+            End If
+            If .FileExists("ffmpeg.exe") = False Then
+                msg = "ffmpeg.exe がありません。" & Chr(10) & "ダウンロードしてく同一ディレクトリにコピーしてください。"
+                ' Adding 2 keeps bit 1, so both missing gives 3.
+                ferr = ferr + 2
+                MessageBox.Show(msg, "CWS2FWS変換君", _
+                                MessageBoxButtons.OK, _
+                                MessageBoxIcon.Exclamation)
+            End If
+
+        End With
+
+
+    End Sub
+End Class
