@@ -1,0 +1,11 @@
+Public Class AboutBox1
+
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LabelProductName.Text = My.Application.Info.ProductName
+        LabelVersion.Text = "バージョン " & My.Application.Info.Version.ToString(2)
+    End Sub
+
+    Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
+        Me.Close()
+    End Sub
+End Class
