@@ -3,6 +3,7 @@ Imports System.IO
 Public Class Form1
 
     Private ferr As Integer
+    Private tmpdir As String = Path.GetTempPath()
 
     Private Sub TextBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop
         Dim fname As String
@@ -39,7 +40,7 @@ Public Class Form1
         TextBox1.Text = e.Data.GetData(DataFormats.FileDrop)(0)
         TextBox6.Text = ""
 
-        File.Copy(TextBox1.Text, "C:\windows\temp\temp.flv", True)
+        File.Copy(TextBox1.Text, tmpdir & "temp.flv", True)
 
         exttmp = ""
         flv_tarea = ""
@@ -63,7 +64,7 @@ Public Class Form1
         ' Drops the last four characters as the extension, so "clip.flv" becomes "clip".
         fname = Mid(exttmp, 1, Len(exttmp) - 4)
         'フォーマット判定
-        fname2 = "C:\windows\temp\temp.flv"
+        fname2 = tmpdir & "temp.flv"
         f2info = New FileInfo(fname2)
         If (f2info.Exists = True AndAlso f2info.Length > 0) Then
             Dim int As New BinaryReader(f2info.OpenRead())
@@ -76,8 +77,8 @@ Public Class Form1
         '43->CWS
         TextBox6.Text = "FLV"
         If ext = 43 Then
-            fopt = " C:\windows\temp\temp.flv C:\windows\temp\temp_.flv"
-            Dim p As Process = Process.Start("cws2fws", fopt)
+            fopt = " " & tmpdir & "temp.flv " & tmpdir & "temp_.flv"
+            Dim p As Process = Process.Start("cws2fws.exe", fopt)
             ' Waiting ensures temp_.flv exists before the next step reads it.
             p.WaitForExit()
             p.Close()
@@ -85,21 +86,21 @@ Public Class Form1
             TextBox6.Text = "CWS"
         Else
             ' Copying unchanged keeps temp_.flv as the single input for every later step.
-            File.Copy("C:\windows\temp\temp.flv", "C:\windows\temp\temp_.flv", True)
+            File.Copy(tmpdir & "temp.flv", tmpdir & "temp_.flv", True)
         End If
         If RadioButton2.Checked Then
-            Dim p As Process = Process.Start("ffmpeg", _
-                               "-i C:\windows\temp\temp_.flv " & _
+            Dim p As Process = Process.Start("ffmpeg.exe", _
+                               "-i " & tmpdir & "temp_.flv " & _
                               TextBox4.Text & _
-                              " C:\windows\temp\temp.wmp")
+                              " " & tmpdir & "temp.wmp")
             p.WaitForExit()
             p.Close()
             p.Dispose()
             ' The result goes beside the original as name plus the TextBox2 suffix.
-            File.Copy("C:\windows\temp\temp.wmp", flv_tarea & fname & TextBox2.Text & ".wmp", True)
-            File.Delete("C:\windows\temp\temp.flv")
-            File.Delete("C:\windows\temp\temp_.flv")
-            File.Delete("C:\windows\temp\temp.wmp")
+            File.Copy(tmpdir & "temp.wmp", flv_tarea & fname & TextBox2.Text & ".wmp", True)
+            File.Delete(tmpdir & "temp.flv")
+            File.Delete(tmpdir & "temp_.flv")
+            File.Delete(tmpdir & "temp.wmp")
         End If
         If RadioButton3.Checked Then
             tmpout = TextBox5.Text
@@ -110,22 +111,22 @@ Public Class Form1
             exttail = ".avi"
         End If
         If RadioButton5.Checked Then
-            File.Copy("C:\windows\temp\temp_.flv", flv_tarea & fname & TextBox2.Text & ".flv", True)
-            File.Delete("C:\windows\temp\temp.flv")
-            File.Delete("C:\windows\temp\temp_.flv")
+            File.Copy(tmpdir & "temp_.flv", flv_tarea & fname & TextBox2.Text & ".flv", True)
+            File.Delete(tmpdir & "temp.flv")
+            File.Delete(tmpdir & "temp_.flv")
         End If
         If RadioButton1.Checked Then
-            Dim p As Process = Process.Start("ffmpeg", _
-                              "-i C:\windows\temp\temp_.flv " & _
+            Dim p As Process = Process.Start("ffmpeg.exe", _
+                              "-i " & tmpdir & "temp_.flv " & _
                              TextBox3.Text & _
-                             "C:\windows\temp\temp.mp3")
+                             tmpdir & "temp.mp3")
             p.WaitForExit()
             p.Close()
             p.Dispose()
-            File.Copy("C:\windows\temp\temp.mp3", flv_tarea & fname & TextBox2.Text & ".mp3", True)
-            File.Delete("C:\windows\temp\temp.flv")
-            File.Delete("C:\windows\temp\temp_.flv")
-            File.Delete("C:\windows\temp\temp.mp3")
+            File.Copy(tmpdir & "temp.mp3", flv_tarea & fname & TextBox2.Text & ".mp3", True)
+            File.Delete(tmpdir & "temp.flv")
+            File.Delete(tmpdir & "temp_.flv")
+            File.Delete(tmpdir & "temp.mp3")
         End If
     End Sub
 
