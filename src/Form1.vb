@@ -62,7 +62,7 @@ Public Class Form1
             End If
         Next
         ' Drops the last four characters as the extension, so "clip.flv" becomes "clip".
-        fname = Mid(exttmp, 1, Len(exttmp) - 4)
+        fname = Mid(exttmp, 1, Math.Max(Len(exttmp) - 4, 0))
         'フォーマット判定
         fname2 = tmpdir & "temp.flv"
         f2info = New FileInfo(fname2)
@@ -117,13 +117,21 @@ Public Class Form1
         End If
         If RadioButton1.Checked Then
             Dim p As Process = Process.Start("ffmpeg.exe", _
-                              "-i " & tmpdir & "temp_.flv " & _
+                              "-y -i " & tmpdir & "temp_.flv " & _
                              TextBox3.Text & _
-                             tmpdir & "temp.mp3")
+                             " " & tmpdir & "temp.mp3")
             p.WaitForExit()
+            Dim failed As Boolean = p.ExitCode <> 0
             p.Close()
             p.Dispose()
-            File.Copy(tmpdir & "temp.mp3", flv_tarea & fname & TextBox2.Text & ".mp3", True)
+            If failed Then
+                MessageBox.Show( _
+                     "ffmpeg.exe で MP3 に変換できませんでした。", "CWS2FWS変換君", _
+                      MessageBoxButtons.OK, _
+                      MessageBoxIcon.Exclamation)
+            Else
+                File.Copy(tmpdir & "temp.mp3", flv_tarea & fname & TextBox2.Text & ".mp3", True)
+            End If
             File.Delete(tmpdir & "temp.flv")
             File.Delete(tmpdir & "temp_.flv")
             File.Delete(tmpdir & "temp.mp3")

@@ -56,9 +56,27 @@ Public Class DropTests
         Assert.Equal(File.ReadAllBytes(fws), File.ReadAllBytes(Path.Combine(folder, "clip_out.flv")))
     End Sub
 
+    ' Clicks away each message box that the action shows, as a user would, and counts them.
+    Private Function Boxes(ByVal action As Action) As Integer
+        Dim count As Integer = 0
+        Using closer As New Timer With {.Interval = 100, .Enabled = True}
+            AddHandler closer.Tick, Sub(sender, e)
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
+                                            count += 1
+                                            box.Close()
+                                        Next
+                                    End Sub
+            action()
+        End Using
+        Return count
+    End Function
+
     <Fact>
     Public Sub Mp3IsTheDefaultAndHoldsTheSound()
-        Drop(cws)
+        ' A temp.mp3 left by an earlier run, and options typed without the trailing space.
+        File.WriteAllText(Path.Combine(Path.GetTempPath(), "temp.mp3"), "stale")
+        form.TextBox3.Text = "-acodec copy"
+        Assert.Equal(0, Boxes(Sub() Drop(cws)))
         Dim probe As Process = Process.Start(New ProcessStartInfo("ffprobe", "-v error -show_entries stream=codec_name,duration -of csv=p=0 " & Path.Combine(folder, "comp_out.mp3")) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim streams As String = probe.StandardOutput.ReadToEnd().Trim()
         probe.WaitForExit()
@@ -68,20 +86,16 @@ Public Class DropTests
     <Fact>
     Public Sub MissingHelpersAreWarnedAndBlockTheDrop()
         Environment.CurrentDirectory = folder
-        Dim boxes As Integer = 0
-        ' Clicks away each message box as a user would.
-        Using closer As New Timer With {.Interval = 100, .Enabled = True}
-            AddHandler closer.Tick, Sub(sender, e)
-                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                            boxes += 1
-                                            box.Close()
-                                        Next
-                                    End Sub
-            form.Show()
-            Assert.Equal(2, boxes)
-            Drop(cws)
-            Assert.Equal(4, boxes)
-        End Using
+        Assert.Equal(2, Boxes(AddressOf form.Show))
+        Assert.Equal(2, Boxes(Sub() Drop(cws)))
         Assert.Equal(New String() {"clip.swf", "comp.flv"}, Directory.GetFiles(folder).Select(AddressOf Path.GetFileName).OrderBy(Function(n) n))
+    End Sub
+
+    <Fact>
+    Public Sub FailedMp3IsWarnedAndWritesNothing()
+        ' A download cut short after the header: ffmpeg finds no sound in it.
+        File.WriteAllBytes(Path.Combine(folder, "cut.flv"), File.ReadAllBytes(fws).Take(20).ToArray())
+        Assert.Equal(1, Boxes(Sub() Drop(Path.Combine(folder, "cut.flv"))))
+        Assert.False(File.Exists(Path.Combine(folder, "cut_out.mp3")))
     End Sub
 End Class
