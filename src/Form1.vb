@@ -10,12 +10,12 @@ Public Class Form1
         Dim fname2 As String
         Dim f2info As FileInfo
         Dim fopt As String
-        Dim flv_tarea As String
-        Dim exttmp As String
+        Dim fdir As String
+        Dim fnameext As String
         Dim cnt As Integer
         Dim exttail As String
-        Dim ext As Integer
-        Dim extpar As Integer
+        Dim firstbyte As Integer
+        Dim dirpart As Integer
         Dim tmpstr As String
         Dim tmpout As String
         Dim sbar1 As New ToolStripStatusLabel
@@ -42,41 +42,41 @@ Public Class Form1
 
         File.Copy(TextBox1.Text, tmpdir & "temp.flv", True)
 
-        exttmp = ""
-        flv_tarea = ""
+        fnameext = ""
+        fdir = ""
         ' Walks the path from the end: trailing ASCII or full-width spaces are skipped, characters
         ' before the last backslash form the file name, and the rest forms the folder. Example:
         ' "D:\v\clip.flv" gives "D:\v\" and "clip.flv".
         For cnt = 0 To Len(TextBox1.Text) - 1
             tmpstr = Mid(TextBox1.Text, Len(TextBox1.Text) - cnt, 1)
-            If (tmpstr = " " Or tmpstr = "　") And extpar = 0 Then
+            If (tmpstr = " " Or tmpstr = "　") And dirpart = 0 Then
                 Continue For
             End If
-            If tmpstr = "\" And extpar = 0 Then
-                extpar = 1
+            If tmpstr = "\" And dirpart = 0 Then
+                dirpart = 1
             End If
-            If extpar = 0 Then
-                exttmp = tmpstr & exttmp
+            If dirpart = 0 Then
+                fnameext = tmpstr & fnameext
             Else
-                flv_tarea = tmpstr & flv_tarea
+                fdir = tmpstr & fdir
             End If
         Next
         ' Drops the last four characters as the extension, so "clip.flv" becomes "clip".
-        fname = Mid(exttmp, 1, Math.Max(Len(exttmp) - 4, 0))
+        fname = Mid(fnameext, 1, Math.Max(Len(fnameext) - 4, 0))
         'フォーマット判定
         fname2 = tmpdir & "temp.flv"
         f2info = New FileInfo(fname2)
         If (f2info.Exists = True AndAlso f2info.Length > 0) Then
-            Dim int As New BinaryReader(f2info.OpenRead())
+            Dim reader As New BinaryReader(f2info.OpenRead())
             ' ToString gives two hex digits per byte, e.g. first byte 0x43 yields "43", which the
             ' implicit conversion to Integer reads as decimal 43.
-            ext = BitConverter.ToString(int.ReadBytes(1))
-            int.Close()
-            int = Nothing
+            firstbyte = BitConverter.ToString(reader.ReadBytes(1))
+            reader.Close()
+            reader = Nothing
         End If
         '43->CWS
         TextBox6.Text = "FLV"
-        If ext = 43 Then
+        If firstbyte = 43 Then
             fopt = " " & tmpdir & "temp.flv " & tmpdir & "temp_.flv"
             Dim p As Process = Process.Start("cws2fws.exe", fopt)
             ' Waiting ensures temp_.flv exists before the next step reads it.
@@ -97,7 +97,7 @@ Public Class Form1
             p.Close()
             p.Dispose()
             ' The result goes beside the original as name plus the TextBox2 suffix.
-            File.Copy(tmpdir & "temp.wmp", flv_tarea & fname & TextBox2.Text & ".wmp", True)
+            File.Copy(tmpdir & "temp.wmp", fdir & fname & TextBox2.Text & ".wmp", True)
             File.Delete(tmpdir & "temp.flv")
             File.Delete(tmpdir & "temp_.flv")
             File.Delete(tmpdir & "temp.wmp")
@@ -111,7 +111,7 @@ Public Class Form1
             exttail = ".avi"
         End If
         If RadioButton5.Checked Then
-            File.Copy(tmpdir & "temp_.flv", flv_tarea & fname & TextBox2.Text & ".flv", True)
+            File.Copy(tmpdir & "temp_.flv", fdir & fname & TextBox2.Text & ".flv", True)
             File.Delete(tmpdir & "temp.flv")
             File.Delete(tmpdir & "temp_.flv")
         End If
@@ -130,7 +130,7 @@ Public Class Form1
                       MessageBoxButtons.OK, _
                       MessageBoxIcon.Exclamation)
             Else
-                File.Copy(tmpdir & "temp.mp3", flv_tarea & fname & TextBox2.Text & ".mp3", True)
+                File.Copy(tmpdir & "temp.mp3", fdir & fname & TextBox2.Text & ".mp3", True)
             End If
             File.Delete(tmpdir & "temp.flv")
             File.Delete(tmpdir & "temp_.flv")
