@@ -7,8 +7,7 @@ Public Class Form1
 
     Private Sub TextBox1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop
         Dim fname As String
-        Dim fname2 As String
-        Dim f2info As FileInfo
+        Dim tmpinfo As FileInfo
         Dim fopt As String
         Dim fdir As String
         Dim fnameext As String
@@ -18,7 +17,6 @@ Public Class Form1
         Dim dirpart As Integer
         Dim tmpstr As String
         Dim tmpout As String
-        Dim sbar1 As New ToolStripStatusLabel
         ' ferr is a bit set: 1 means cws2fws.exe is missing, 2 means ffmpeg.exe is missing.
         If (ferr And 1) <> 0 Then
             MessageBox.Show( _
@@ -64,10 +62,9 @@ Public Class Form1
         ' Drops the last four characters as the extension, so "clip.flv" becomes "clip".
         fname = Mid(fnameext, 1, Math.Max(Len(fnameext) - 4, 0))
         'フォーマット判定
-        fname2 = tmpdir & "temp.flv"
-        f2info = New FileInfo(fname2)
-        If (f2info.Exists = True AndAlso f2info.Length > 0) Then
-            Dim reader As New BinaryReader(f2info.OpenRead())
+        tmpinfo = New FileInfo(tmpdir & "temp.flv")
+        If (tmpinfo.Exists = True AndAlso tmpinfo.Length > 0) Then
+            Dim reader As New BinaryReader(tmpinfo.OpenRead())
             ' ToString gives two hex digits per byte, e.g. first byte 0x43 yields "43", which the
             ' implicit conversion to Integer reads as decimal 43.
             firstbyte = BitConverter.ToString(reader.ReadBytes(1))
