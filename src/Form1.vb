@@ -151,14 +151,14 @@ Public Class Form1
         'マイコンピュータを取得
         With My.Computer.FileSystem
             If .FileExists("cws2fws.exe") = False Then
-                msg = "cws2fws.exe がありません。" & Chr(10) & "ダウンロードしてく同一ディレクトリにコピーしてください。"
+                msg = "cws2fws.exe がありません。" & vbLf & "ダウンロードしてく同一ディレクトリにコピーしてください。"
                 ferr = 1
                    MessageBox.Show(msg, "CWS2FWS変換君", _
                                    MessageBoxButtons.OK, _
                                    MessageBoxIcon.Exclamation)
             End If
             If .FileExists("ffmpeg.exe") = False Then
-                msg = "ffmpeg.exe がありません。" & Chr(10) & "ダウンロードしてく同一ディレクトリにコピーしてください。"
+                msg = "ffmpeg.exe がありません。" & vbLf & "ダウンロードしてく同一ディレクトリにコピーしてください。"
                 ' Adding 2 keeps bit 1, so both missing gives 3.
                 ferr = ferr + 2
                 MessageBox.Show(msg, "CWS2FWS変換君", _
